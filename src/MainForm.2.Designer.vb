@@ -1,0 +1,61 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TextFile As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonFileSelect As System.Windows.Forms.Button
+    Friend WithEvents LabelFile As System.Windows.Forms.Label
+    Friend WithEvents TextMD5 As System.Windows.Forms.TextBox
+    Friend WithEvents TextSHA1 As System.Windows.Forms.TextBox
+    Friend WithEvents LabelMD5 As System.Windows.Forms.Label
+    Friend WithEvents LabelSHA1 As System.Windows.Forms.Label
+    Friend WithEvents LabelSHA256 As System.Windows.Forms.Label
+    Friend WithEvents TextSHA256 As System.Windows.Forms.TextBox
+    Friend WithEvents LabelSHA512 As System.Windows.Forms.Label
+    Friend WithEvents TextSHA512 As System.Windows.Forms.TextBox
+    Friend WithEvents ToolTipLanguage As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolMainBar As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolButtonExit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolButtonAbout As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PictureTool As System.Windows.Forms.PictureBox
+    Friend WithEvents LabelTool As System.Windows.Forms.Label
+    Friend WithEvents ToolMainSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolButtonExport As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents ToolButtonExportXML As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolButtonExportCSV As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolButtonExportTXT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabDataType As System.Windows.Forms.TabControl
+    Friend WithEvents TabPageFile As System.Windows.Forms.TabPage
+    Friend WithEvents ToolButtonExportHTML As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolButtonHelp As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TabPageOption As System.Windows.Forms.TabPage
+    Friend WithEvents CheckIncludeDirectory As System.Windows.Forms.CheckBox
+    Friend WithEvents ToolButtonExportSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolButtonExportClipboard As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CheckOpenExport As System.Windows.Forms.CheckBox
+    Friend WithEvents TabPageDirectory As System.Windows.Forms.TabPage
+    Friend WithEvents ButtonDirectorySelect As System.Windows.Forms.Button
+    Friend WithEvents TextDirectory As System.Windows.Forms.TextBox
+    Friend WithEvents LabelDirectory As System.Windows.Forms.Label
+    Friend WithEvents ListDirectoryFile As System.Windows.Forms.ListView
+    Friend WithEvents ColumnFile As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnChecksum As System.Windows.Forms.ColumnHeader
+    Friend WithEvents CheckSubDirectory As System.Windows.Forms.CheckBox
+    Friend WithEvents bgWrkrList As System.ComponentModel.BackgroundWorker
+    Friend WithEvents MainStatusStrip As System.Windows.Forms.StatusStrip
+    Friend WithEvents StatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents StatusStop As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ColumnSize As System.Windows.Forms.ColumnHeader
+    Friend WithEvents LabelFilesCount As System.Windows.Forms.Label
+    Friend WithEvents LabelFilesCountValue As System.Windows.Forms.Label
+    Friend WithEvents LabelDirectoriesCount As System.Windows.Forms.Label
+    Friend WithEvents LabelDirectoriesCountValue As System.Windows.Forms.Label
+    Friend WithEvents TextExplorationFilter As System.Windows.Forms.TextBox
+    Friend WithEvents GroupDirPreferences As System.Windows.Forms.GroupBox
+    Friend WithEvents LabelChecksumAlgorithm As System.Windows.Forms.Label
+    Friend WithEvents ListChecksumAlgorithm As System.Windows.Forms.ComboBox
+    Friend WithEvents ButtonDirectoryExplore As System.Windows.Forms.Button
+    Friend WithEvents CheckSavePreferences As System.Windows.Forms.CheckBox
+    Friend WithEvents TabDirectory As System.Windows.Forms.TabControl
+    Friend WithEvents TabPageDirectoryResult As System.Windows.Forms.TabPage
+
+End Class
