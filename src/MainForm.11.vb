@@ -48,9 +48,11 @@ Partial Public Class MainForm
     ''' <param name="dirEntry">Directory to explore</param>
     ''' <param name="addSubDirectories">Add sub directories information as well</param>
     ''' <param name="filterList">List of extension to filter</param>
+    ''' <param name="mainNode">Tree node of the directory, or Nothing</param>
+    ''' <param name="progressBar">Progress Bar to update</param>
     Private Delegate Sub DirectoryChecksumTable _
    (worker As BackgroundWorker, e As DoWorkEventArgs, ByRef theTable As DataTable, dirEntry As String, addSubDirectories As Boolean,
-   filterList As Collection)
+   filterList As Collection, mainNode As TreeNode, progressBar As ToolStripProgressBar)
 
 #End Region
 

@@ -194,7 +194,8 @@ Partial Public Class MainForm
                                       ByRef theTable As DataTable,
                                       ByVal mainDir As String, Optional addSubDirectories As Boolean = False,
                                       Optional filterList As Collection = Nothing,
-                                      Optional mainNode As TreeNode = Nothing)
+                                      Optional mainNode As TreeNode = Nothing,
+                                      Optional aProgressBar As ToolStripProgressBar = Nothing)
 #Enable Warning IDE0060 ' Supprimer le paramètre inutilisé
         Try
             If worker.CancellationPending() Then
@@ -202,6 +203,9 @@ Partial Public Class MainForm
                 Return
             End If
             myLabelDirectorysDisplay.Invoke(mainDir & "...")
+            ' As in the list version, each folder visited counts once, on the counter of the
+            ' folder that the table belongs to.
+            myIncreaseDirectoriesCounter.Invoke(If(theTable.TableName = TABLE2_NAME, LabelDirectoriesCountValue2, LabelDirectoriesCountValue), aProgressBar, worker)
             Dim theSubNode As TreeNode = Nothing
             Dim theShortDirName = Split(mainDir, Path.DirectorySeparatorChar).Last
             Dim theCumulativeNumberOfDirectories As Long = 0
@@ -264,7 +268,7 @@ Partial Public Class MainForm
                         ' node and no roll-up. Only the top folder's node receives totals, and
                         ' those cover its own files.
                         ExploreDirectoryTable(worker, e, theTable,
-                                              subDirItem, addSubDirectories, filterList, Nothing)
+                                              subDirItem, addSubDirectories, filterList, Nothing, aProgressBar)
                     Next
                 Catch ex As Exception
                 End Try

@@ -54,7 +54,7 @@ Partial Public Class MainForm
 
             ' launch directory exploration into table 1
 
-            Me.Invoke(New DirectoryChecksumTable(AddressOf FillExtensionCounterList), theSender, e, theDataSet2Use.Tables(TABLE1_NAME), CStr(theArguments(6)), CBool(theArguments(7)), hExtensions, CType(theArguments(8), TreeNode), CType(theArguments(15), ToolStripProgressBar))
+            Me.Invoke(New DirectoryChecksumTable(AddressOf ExploreDirectoryTable), theSender, e, theDataSet2Use.Tables(TABLE1_NAME), CStr(theArguments(6)), CBool(theArguments(7)), hExtensions, CType(theArguments(8), TreeNode), CType(theArguments(15), ToolStripProgressBar))
 
             ' launch directory exploration into table 2
 
@@ -68,7 +68,7 @@ Partial Public Class MainForm
                 End If
 
                 ' The tree node is Nothing here, so only the first folder populates the tree.
-                Me.Invoke(New DirectoryChecksumTable(AddressOf FillExtensionCounterList), theSender, e, theDataSet2Use.Tables(TABLE2_NAME), CStr(theArguments(9)), CBool(theArguments(7)), hExtensions, Nothing, CType(theArguments(15), ToolStripProgressBar))
+                Me.Invoke(New DirectoryChecksumTable(AddressOf ExploreDirectoryTable), theSender, e, theDataSet2Use.Tables(TABLE2_NAME), CStr(theArguments(9)), CBool(theArguments(7)), hExtensions, Nothing, CType(theArguments(15), ToolStripProgressBar))
             End If
 
         Catch ex As Exception

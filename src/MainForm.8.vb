@@ -7,9 +7,6 @@ Imports File_Checksum_Utility.ClassCSV
 Partial Public Class MainForm
     Inherits Form
 
-    'Used to avoid repeat after load 
-    Private Property LoadingMode As Boolean
-
     Private Sub ListError_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ListError.KeyPress
         Try
             If ListError.SelectedItems.Count > 0 Then
