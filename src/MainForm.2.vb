@@ -174,7 +174,7 @@ Partial Public Class MainForm
             Dim theItem As ListViewItem = theListV.Items.Add(theRow("Name").ToString)
             If theItem IsNot Nothing Then
                 ' Note 
-                theItem.Tag = theRow("Path").ToString
+                theItem.Tag = Path.Combine(theRow("Path").ToString, theRow("Name").ToString)
                 ' Hash
                 theItem.SubItems.Add(theHash)
                 ' Size
@@ -249,8 +249,8 @@ Partial Public Class MainForm
                 End If
                 Dim theRow As DataRow = theTable.NewRow
 
-                ' Path holds the folder, not the full file name. Rows rebuilt from the table
-                ' therefore put the folder into the item Tag.
+                ' Path holds the folder, not the full file name: the grouping reads it, and the
+                ' rebuilt item joins it to Name for its Tag.
                 theRow.Item("Path") = fInfo.DirectoryName
                 theRow.Item("Name") = fInfo.Name
                 theRow.Item("Ext") = fInfo.Extension
