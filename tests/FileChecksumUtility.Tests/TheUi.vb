@@ -79,7 +79,7 @@ Friend Module TheUi
     ''' <summary>Types the file name into the save dialog and clicks Save.</summary>
     Friend Sub AnswerSaveAs(ByVal theFile As String)
         AnswerDialog(Sub(theDialog)
-                         AllControls(theDialog).OfType(Of ComboBox).First().Text = theFile
+                         AllControls(theDialog).OfType(Of ComboBox).Where(Function(c) c.GetType() Is GetType(ComboBox)).OrderBy(Function(c) c.Top).First().Text = theFile
                          ClickButton(theDialog, "Save")
                      End Sub)
     End Sub
