@@ -8,9 +8,7 @@ Public Class FileActionTests
         Dim theRenamed As String = Path.Combine(theFolder, "sub", "renamed.txt")
         WithMainForm(Sub(theForm)
                          theForm.CheckBackgroundMode.Checked = True
-                         theForm.TabDataType.SelectedTab = theForm.TabPageDirectory
-                         theForm.TextDirectory.Text = theFolder
-                         theForm.ButtonDirectoryExplore.PerformClick()
+                         ScanFolder(theForm, theFolder)
 
                          ItemOf(theForm.ListDirectoryFile, "d.txt").Selected = True
                          Assert.Equal(Path.Combine(theFolder, "sub"), theForm.LabelFileDirectory.Text)

@@ -24,9 +24,7 @@ Public Class FolderTests
         Dim theFolder As String = NewScanFolder()
         WithMainForm(Sub(theForm)
                          theForm.ListChecksumAlgorithm.SelectedIndex = 2
-                         theForm.TabDataType.SelectedTab = theForm.TabPageDirectory
-                         theForm.TextDirectory.Text = theFolder
-                         theForm.ButtonDirectoryExplore.PerformClick()
+                         ScanFolder(theForm, theFolder)
                          CheckScan(theForm, theFolder)
 
                          theForm.CheckFilterExploration.Checked = True
@@ -42,9 +40,7 @@ Public Class FolderTests
         WithMainForm(Sub(theForm)
                          theForm.ListChecksumAlgorithm.SelectedIndex = 2
                          theForm.CheckBackgroundMode.Checked = True
-                         theForm.TabDataType.SelectedTab = theForm.TabPageDirectory
-                         theForm.TextDirectory.Text = theFolder
-                         theForm.ButtonDirectoryExplore.PerformClick()
+                         ScanFolder(theForm, theFolder)
                          CheckScan(theForm, theFolder)
                      End Sub)
     End Sub

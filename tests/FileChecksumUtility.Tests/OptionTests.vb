@@ -41,9 +41,7 @@ Public Class OptionTests
                          theForm.ButtonDuplicateFile.PerformClick()
                          Assert.Equal(Color.FromArgb(255, 128, 128).ToArgb, theForm.ButtonDuplicateFile.BackColor.ToArgb)
 
-                         theForm.TabDataType.SelectedTab = theForm.TabPageDirectory
-                         theForm.TextDirectory.Text = theFolder
-                         theForm.ButtonDirectoryExplore.PerformClick()
+                         ScanFolder(theForm, theFolder)
                          Assert.Equal(theForm.ButtonDuplicateFile.BackColor, ItemOf(theForm.ListDirectoryFile, "a.txt").BackColor)
                      End Sub)
     End Sub

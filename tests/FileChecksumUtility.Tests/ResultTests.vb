@@ -1,17 +1,11 @@
 ''' <summary>J5, J6 and J7: what a scan of the first folder shows besides its list.</summary>
 Public Class ResultTests
 
-    Private Shared Sub Scan(ByVal theForm As MainForm, ByVal theFolder As String)
-        theForm.TabDataType.SelectedTab = theForm.TabPageDirectory
-        theForm.TextDirectory.Text = theFolder
-        theForm.ButtonDirectoryExplore.PerformClick()
-    End Sub
-
     <Fact>
     Public Sub TreeSizeShowsCumulativeSizesAndRanking()
         Dim theFolder As String = NewScanFolder()
         WithMainForm(Sub(theForm)
-                         Scan(theForm, theFolder)
+                         ScanFolder(theForm, theFolder)
                          Dim theTop As TreeNode = theForm.TreeViewDirectories.Nodes(0).FirstNode
                          Assert.Equal(Path.GetFileName(theFolder) & "    27 Bytes", theTop.Text)
                          Assert.Equal("sub    13 Bytes", theTop.FirstNode.Text)
@@ -32,7 +26,7 @@ Public Class ResultTests
     Public Sub StatisticsByCountAndByVolume()
         Dim theFolder As String = NewScanFolder()
         WithMainForm(Sub(theForm)
-                         Scan(theForm, theFolder)
+                         ScanFolder(theForm, theFolder)
                          Dim theTxt As ListViewItem = theForm.ListExtensionCounter.Items(".TXT")
                          Assert.Equal({".TXT", "3", "17 Bytes"}, theTxt.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray())
                          Assert.Equal({"# 2", "4", "27 Bytes"}, theForm.ListExtensionTotal.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray())
@@ -49,7 +43,7 @@ Public Class ResultTests
     Public Sub DuplicatesOnlyKeepsTheColouredRows()
         Dim theFolder As String = NewScanFolder()
         WithMainForm(Sub(theForm)
-                         Scan(theForm, theFolder)
+                         ScanFolder(theForm, theFolder)
                          theForm.ToolButtonDuplicateResult.PerformClick()
                          Assert.Equal({"a.txt", "c.txt"}, theForm.ListDirectoryFile.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(t) t).ToArray())
                      End Sub)

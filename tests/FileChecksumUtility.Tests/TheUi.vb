@@ -105,6 +105,13 @@ Friend Module TheUi
         File.WriteAllText(Path.Combine(NewScanFolder, "sub", "d.txt"), "different")
     End Function
 
+    ''' <summary>Scans the folder from the Folder tab, as a user does.</summary>
+    Friend Sub ScanFolder(ByVal theForm As MainForm, ByVal theFolder As String)
+        theForm.TabDataType.SelectedTab = theForm.TabPageDirectory
+        theForm.TextDirectory.Text = theFolder
+        theForm.ButtonDirectoryExplore.PerformClick()
+    End Sub
+
     ''' <summary>The listed item of a file name.</summary>
     Friend Function ItemOf(ByVal theList As ListView, ByVal theName As String) As ListViewItem
         Return theList.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = theName)
