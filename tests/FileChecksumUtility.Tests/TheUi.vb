@@ -76,8 +76,13 @@ Friend Module TheUi
         AllControls(theDialog).OfType(Of Button).First(Function(b) b.Text = theText).PerformClick()
     End Sub
 
-    ''' <summary>Types the file name into the save dialog and clicks Save.</summary>
+    ''' <summary>
+    ''' Types the file name into the save dialog and clicks Save. Mono's dialog first forgets the
+    ''' folder and names it keeps in ~/.mono/mwf_config: a kept folder that is gone opens it behind
+    ''' a warning box.
+    ''' </summary>
     Friend Sub AnswerSaveAs(ByVal theFile As String)
+        GetType(Form).Assembly.GetType("System.Windows.Forms.MWFConfig").GetMethod("RemoveClass", Reflection.BindingFlags.Static Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, {"FileDialog"})
         AnswerDialog(Sub(theDialog)
                          AllControls(theDialog).OfType(Of ComboBox).Where(Function(c) c.GetType() Is GetType(ComboBox)).OrderBy(Function(c) c.Top).First().Text = theFile
                          ClickButton(theDialog, "Save")
