@@ -375,9 +375,10 @@ Partial Public Class MainForm
                 dirFileResources = Nothing
             Else
                 ' An existing file at the manager's own default location, with none in My
-                ' Documents, switches storage away from My Documents.
+                ' Documents, switches storage away from My Documents and is the one read.
                 If System.IO.File.Exists(dirFileResources) = False And System.IO.File.Exists(prefMgnt.Filename) = True Then
                     CheckUsingMyDocuments.Checked = False
+                    dirFileResources = Nothing
                 Else
                     CheckUsingMyDocuments.Checked = True
                 End If

@@ -12,16 +12,25 @@ Public Class OptionTests
                          theForm.ListLanguageSelection.SelectedIndex = 1
                          theForm.TextDirectory.Text = theFolder
                      End Sub)
-        WithMainForm(Sub(theForm)
-                         Assert.True(theForm.CheckSavePreferences.Checked)
-                         Assert.Equal(3, theForm.DurationBarOldFiles.Value)
-                         Assert.True(theForm.CheckColorLargeFiles.Checked)
-                         Assert.Equal("RIPEMD-160", theForm.ListChecksumAlgorithm.Text)
-                         Assert.Equal("Fichier", theForm.TabPageFile.Text)
-                         Assert.Equal(theFolder, theForm.TextDirectory.Text)
-                         ' Saving is turned off again for the tests that follow.
-                         theForm.CheckSavePreferences.Checked = False
-                     End Sub)
+        ' The program's My Documents folder, there without a Preferences.txt, leaves the file
+        ' beside the program in use.
+        Dim theMyDocuments As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "File Checksum Utility")
+        Dim theMyDocumentsWasThere As Boolean = Directory.Exists(theMyDocuments)
+        Directory.CreateDirectory(theMyDocuments)
+        Try
+            WithMainForm(Sub(theForm)
+                             Assert.True(theForm.CheckSavePreferences.Checked)
+                             Assert.Equal(3, theForm.DurationBarOldFiles.Value)
+                             Assert.True(theForm.CheckColorLargeFiles.Checked)
+                             Assert.Equal("RIPEMD-160", theForm.ListChecksumAlgorithm.Text)
+                             Assert.Equal("Fichier", theForm.TabPageFile.Text)
+                             Assert.Equal(theFolder, theForm.TextDirectory.Text)
+                             ' Saving is turned off again for the tests that follow.
+                             theForm.CheckSavePreferences.Checked = False
+                         End Sub)
+        Finally
+            If Not theMyDocumentsWasThere Then Directory.Delete(theMyDocuments, True)
+        End Try
         WithMainForm(Sub(theForm) Assert.False(theForm.CheckSavePreferences.Checked))
     End Sub
 
