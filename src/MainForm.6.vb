@@ -221,9 +221,7 @@ Partial Public Class MainForm
                     theSubNode.Tag = New ClassDirectoryInfo(mainDir, theCumulativeNumberOfDirectories, 0)
                     If (IsNothing(theSubNode.Tag) = False) Then
                         CType(theSubNode.Tag, ClassDirectoryInfo).Name = theShortDirName
-                        ' Here the constructor's count is followed by +=, whereas the list version
-                        ' assigns.
-                        CType(theSubNode.Tag, ClassDirectoryInfo).CumulativeNumberOfDirectories += theCumulativeNumberOfDirectories
+                        CType(theSubNode.Tag, ClassDirectoryInfo).CumulativeNumberOfDirectories = theCumulativeNumberOfDirectories
                     End If
                 End If
             End If
@@ -264,11 +262,10 @@ Partial Public Class MainForm
                 '
                 Try
                     For Each subDirItem In Directory.EnumerateDirectories(mainDir).OrderBy(Function(x) x)
-                        ' Nothing is passed as the parent node here, so subfolders get no tree
-                        ' node and no roll-up. Only the top folder's node receives totals, and
-                        ' those cover its own files.
+                        ' This folder's node is passed as the parent, so children nest under it,
+                        ' as in the list version.
                         ExploreDirectoryTable(worker, e, theTable,
-                                              subDirItem, addSubDirectories, filterList, Nothing, aProgressBar)
+                                              subDirItem, addSubDirectories, filterList, theSubNode, aProgressBar)
                     Next
                 Catch ex As Exception
                 End Try
@@ -278,10 +275,16 @@ Partial Public Class MainForm
             ' output the sub total
             '
             If (IsNothing(theSubNode) = False And IsNothing(mainNode) = False) Then
+                If (CType(theSubNode.Tag, ClassDirectoryInfo).CumulativeNumberOfDirectories <= 0) Then
+                    theSubNode.Text = CType(theSubNode.Tag, ClassDirectoryInfo).Name & "    " &
+                                      CType(theSubNode.Tag, ClassDirectoryInfo).FormattedCumulativeBytes()
+                End If
                 If (IsNothing(theSubNode.Tag) = False And IsNothing(mainNode.Tag) = False) Then
                     CType(mainNode.Tag, ClassDirectoryInfo).CumulativeBytes += CType(theSubNode.Tag, ClassDirectoryInfo).CumulativeBytes
                     CType(mainNode.Tag, ClassDirectoryInfo).CumulativeNumberOfFiles += CType(theSubNode.Tag, ClassDirectoryInfo).CumulativeNumberOfFiles
                     CType(mainNode.Tag, ClassDirectoryInfo).CumulativeNumberOfDirectories += CType(theSubNode.Tag, ClassDirectoryInfo).CumulativeNumberOfDirectories
+                    mainNode.Text = CType(mainNode.Tag, ClassDirectoryInfo).Name & "    " &
+                                    CType(mainNode.Tag, ClassDirectoryInfo).FormattedCumulativeBytes()
                 End If
             End If
         Catch ex As Exception

@@ -84,6 +84,8 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub BgWrkrTable_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles bgWrkrTable.RunWorkerCompleted
         Try
+            StatusStop.Visible = False
+
             If Not e.Cancelled Then
                 If e.Error IsNot Nothing Then AddError("Directory exploring operation failed: " & e.Error.Message, Nothing, Nothing, ListError)
             End If
@@ -106,9 +108,9 @@ Partial Public Class MainForm
                     Dim theItem As ListViewItem = Nothing
                     Dim theItemText As String = Nothing
 
-                    ' Groups are matched by the last folder name only. So "C:\a\bin" and
-                    ' "C:\b\bin" share whichever "bin" group was created first. The group Tag
-                    ' holds its index as a string, and -1 means no group was found yet.
+                    ' Groups are matched by the row's whole folder, so "C:\a\bin" and "C:\b\bin"
+                    ' each get their own group. The group Tag holds its index as a string, and -1
+                    ' means no group was found yet.
                     For Each theRow As DataRow In theDataSet.Tables(TABLE1_NAME).Rows
                         theGroup = Nothing
                         hItemCounter = -1
@@ -116,7 +118,7 @@ Partial Public Class MainForm
                         ' if does not exist, create new Group (subdir)
 
                         For Each theItemGroup As ListViewGroup In ListDirectoryFile.Groups
-                            If theItemGroup.Name = Split(theRow("Path").ToString, Path.DirectorySeparatorChar).Last Then
+                            If theItemGroup.Name = theRow("Path").ToString Then
 
                                 ' update existing groups
 
@@ -138,7 +140,7 @@ Partial Public Class MainForm
                             theGroup = New ListViewGroup
                             If theGroup Is Nothing Then Continue For
 
-                            theGroup.Name = Split(theRow("Path").ToString, Path.DirectorySeparatorChar).Last
+                            theGroup.Name = theRow("Path").ToString
                             theGroup.Header = theRow("Path").ToString
                             Try
                                 With theGroup
@@ -230,7 +232,7 @@ Partial Public Class MainForm
                             ' if does not exist, create new Group (subdir)
 
                             For Each theItemGroup As ListViewGroup In ListDirectoryFile2.Groups
-                                If theItemGroup.Name = Split(theRow("Path").ToString, Path.DirectorySeparatorChar).Last Then
+                                If theItemGroup.Name = theRow("Path").ToString Then
 
                                     ' update existing groups
 
@@ -252,7 +254,7 @@ Partial Public Class MainForm
                                 theGroup = New ListViewGroup
                                 If theGroup Is Nothing Then Continue For
 
-                                theGroup.Name = Split(theRow("Path").ToString, Path.DirectorySeparatorChar).Last
+                                theGroup.Name = theRow("Path").ToString
                                 theGroup.Header = theRow("Path").ToString
                                 Try
                                     With theGroup
@@ -313,6 +315,7 @@ Partial Public Class MainForm
             ' Always runs, so the inputs are re-enabled and the compare and swap buttons are
             ' re-evaluated, even after an error.
             UpdateFileExtStats()
+            StatusLabel.Visible = False
 
             ' re-enable text box
             TextDirectory.Enabled = True

@@ -16,6 +16,8 @@ Public Class FolderTests
             Assert.Equal(.ButtonDuplicateFileOther.BackColor, ItemOf(.ListDirectoryFile, "c.txt").BackColor)
             Assert.Equal(.ListDirectoryFile.BackColor, ItemOf(.ListDirectoryFile, "d.txt").BackColor)
             Assert.Equal(Path.Combine(theFolder, "sub", "c.txt"), ItemOf(.ListDirectoryFile, "c.txt").Tag)
+            Assert.False(.StatusStop.Visible)
+            Assert.False(.StatusLabel.Visible)
         End With
     End Sub
 
@@ -42,6 +44,13 @@ Public Class FolderTests
                          theForm.CheckBackgroundMode.Checked = True
                          ScanFolder(theForm, theFolder)
                          CheckScan(theForm, theFolder)
+
+                         ' A subfolder of the same name has a group of its own.
+                         Directory.CreateDirectory(Path.Combine(theFolder, "sub", "sub"))
+                         File.WriteAllText(Path.Combine(theFolder, "sub", "sub", "e.txt"), "e")
+                         theForm.ButtonDirectoryExplore.PerformClick()
+                         Assert.Equal(Path.Combine(theFolder, "sub") & " = Files #2, Folders #1", ItemOf(theForm.ListDirectoryFile, "c.txt").Group.Header)
+                         Assert.Equal(Path.Combine(theFolder, "sub", "sub") & " = Files #1, Folders #0", ItemOf(theForm.ListDirectoryFile, "e.txt").Group.Header)
                      End Sub)
     End Sub
 

@@ -1,10 +1,13 @@
 ''' <summary>J5, J6 and J7: what a scan of the first folder shows besides its list.</summary>
 Public Class ResultTests
 
-    <Fact>
-    Public Sub TreeSizeShowsCumulativeSizesAndRanking()
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub TreeSizeShowsCumulativeSizesAndRanking(ByVal backgroundMode As Boolean)
         Dim theFolder As String = NewScanFolder()
         WithMainForm(Sub(theForm)
+                         theForm.CheckBackgroundMode.Checked = backgroundMode
                          ScanFolder(theForm, theFolder)
                          Dim theTop As TreeNode = theForm.TreeViewDirectories.Nodes(0).FirstNode
                          Assert.Equal(Path.GetFileName(theFolder) & "    27 Bytes", theTop.Text)
