@@ -56,7 +56,7 @@ Public Module LanguageResourcesManagement
                     ' own type name, so it falls through every case and is skipped.
                     Dim strType As String = aCtrl.GetType().ToString.Replace("System.Windows.Forms.", "")
                     Select Case strType
-                        Case "TextBox", "Label", "CheckBox", "Button"
+                        Case "TextBox", "Label", "CheckBox", "Button", "RadioButton"
                             ' Empty texts are not stored. On loading, a missing key leaves the
                             ' control as designed, so these controls keep their empty text.
                             If Len(aCtrl.Text) > 0 Then SetValue(aCtrl.Name + ".Text", aCtrl.Text, idTable)
@@ -86,7 +86,7 @@ Public Module LanguageResourcesManagement
                             End If
                         ' These containers store no text of their own. Only their children are
                         ' collected.
-                        Case "TabControl", "TableLayoutPanel"
+                        Case "TabControl", "TableLayoutPanel", "Panel"
                             GetAllFormControls(aCtrl.Controls, theToolTipLanguage, idTable)
                         Case "GroupBox", "TabPage"
                             If Len(aCtrl.Text) > 0 Then SetValue(aCtrl.Name + ".Text", aCtrl.Text, idTable)

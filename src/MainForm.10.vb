@@ -110,8 +110,8 @@ Partial Public Class MainForm
                 Dim tempFileName As String = System.IO.Path.GetFileName(theNewFile)
 
                 ' RenameFile does not overwrite, so a file already carrying the target name is
-                ' removed first.
-                If System.IO.File.Exists(theDirectory & tempFileName) Then FileSystem.DeleteFile(theDirectory & tempFileName)
+                ' removed first, unless that name is the source's own, in any letter case.
+                If System.IO.File.Exists(theDirectory & tempFileName) AndAlso Not String.Equals(tempFileName, System.IO.Path.GetFileName(thePreviousFile), StringComparison.OrdinalIgnoreCase) Then FileSystem.DeleteFile(theDirectory & tempFileName)
                 FileSystem.RenameFile(thePreviousFile, tempFileName)
                 RenameTheFile = True
             End If

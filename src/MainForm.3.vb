@@ -40,13 +40,13 @@ Partial Public Class MainForm
 			If ListChecksumAlgorithm.Items.Count > 0 Then ListChecksumAlgorithm.SelectedIndex = 0
 			Call LoadPreferences()
 
-			' When preferences are not saved, the first language is picked, and the selection
-			' change raises the handler. Otherwise LoadingMode is cleared first so the direct
-			' call passes the handler's guard.
+			' LoadingMode is cleared first so that the handler passes its guard. When preferences
+			' are not saved, the first language is picked, and the selection change raises the
+			' handler. Otherwise the handler is called directly.
+			LoadingMode = False
 			If Not CheckSavePreferences.Checked And ListLanguageSelection.Items.Count > 0 Then
 				ListLanguageSelection.SelectedIndex = 0
 			Else
-				LoadingMode = False
 				Call ListLanguageSelection_SelectedIndexChanged(sender, e)
 			End If
 

@@ -28,10 +28,19 @@ Public Class LanguageTests
                          Dim theCollected As String = File.ReadAllText(Path.Combine(Application.StartupPath, "Resources.txt"))
                          Assert.Contains("[MainForm=", theCollected)
                          Assert.Contains("TabPageFile.Text=File", theCollected)
+                         ' Controls inside a panel, and radio buttons, are collected too.
+                         Assert.Contains("LabelDirectory.Text=Folder path and name", theCollected)
+                         Assert.Contains("RadioStatisticType.Text=", theCollected)
 
                          Assert.True(theForm.RenameTheFile(theFile, Path.Combine(NewFolder(), "new.txt")))
                          Assert.Equal("content", File.ReadAllText(Path.Combine(Path.GetDirectoryName(theFile), "new.txt")))
                          Assert.False(File.Exists(theFile))
+
+                         ' A new name that is the file's own keeps the file; the failed rename is reported.
+                         Dim theRenamed As String = Path.Combine(Path.GetDirectoryName(theFile), "new.txt")
+                         AnswerDialog(Sub(theBox) ClickButton(theBox, "OK"))
+                         Assert.False(theForm.RenameTheFile(theRenamed, theRenamed))
+                         Assert.Equal("content", File.ReadAllText(theRenamed))
                      End Sub)
     End Sub
 

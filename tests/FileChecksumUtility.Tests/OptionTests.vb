@@ -31,7 +31,11 @@ Public Class OptionTests
         Finally
             If Not theMyDocumentsWasThere Then Directory.Delete(theMyDocuments, True)
         End Try
-        WithMainForm(Sub(theForm) Assert.False(theForm.CheckSavePreferences.Checked))
+        ' With saving off, the first language is loaded at the start: its window title shows.
+        WithMainForm(Sub(theForm)
+                         Assert.False(theForm.CheckSavePreferences.Checked)
+                         Assert.Equal("File Checksum Utility", theForm.Text)
+                     End Sub)
     End Sub
 
     <Fact>
