@@ -383,10 +383,10 @@ Partial Public Class MainForm
     Private Sub ListDirectoryFile_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ListDirectoryFile.KeyPress
         Try
             If (ListDirectoryFile.SelectedItems.Count > 0) Then
-                Clipboard.Clear()
                 ' Ctrl+C reaches KeyPress as character code 3. Only the first selected item is
                 ' copied, with its sub-items joined by spaces.
                 If (Control.ModifierKeys = Keys.Control AndAlso Asc(e.KeyChar) = 3) Then
+                    Clipboard.Clear()
                     Dim myText As String = Nothing
                     For I = 0 To ListDirectoryFile.SelectedItems(0).SubItems.Count - 1
                         myText &= ListDirectoryFile.SelectedItems(0).SubItems(I).Text & " "
@@ -395,7 +395,7 @@ Partial Public Class MainForm
                 End If
             End If
         Catch ex As Exception
-
+            AddError("Copying file row to clipboard operation failed.", ex, Nothing, Nothing)
         End Try
     End Sub
     Private Sub ListDirectoryFile_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles ListDirectoryFile.MouseDoubleClick

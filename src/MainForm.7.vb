@@ -435,16 +435,15 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Any key press with a selection clears the clipboard, not only Ctrl+C. Character 3 with
-    ''' Control alone copies the first selected row, with its cells joined by spaces. Ctrl+Shift+C
-    ''' does not match.
+    ''' Character 3 with Control alone copies the first selected row, with its cells joined by
+    ''' spaces; other keys leave the clipboard as it is. Ctrl+Shift+C does not match.
     ''' </summary>
     Private Sub ListFileDetail_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ListFileDetail.KeyPress
         Try
             If ListFileDetail.SelectedItems.Count > 0 Then
-                Clipboard.Clear()
 
                 If ModifierKeys = Keys.Control AndAlso Asc(e.KeyChar) = 3 Then
+                    Clipboard.Clear()
                     Dim theString As String = Nothing
                     For i As Integer = 0 To ListFileDetail.SelectedItems(0).SubItems.Count - 1
                         theString &= ListFileDetail.SelectedItems(0).SubItems(i).Text & " "
@@ -453,6 +452,7 @@ Partial Public Class MainForm
                 End If
             End If
         Catch ex As Exception
+            AddError("Copying file detail row to clipboard operation failed.", ex, Nothing, Nothing)
         End Try
     End Sub
 
@@ -529,9 +529,9 @@ Partial Public Class MainForm
     Private Sub ListDirectoryFile2_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ListDirectoryFile2.KeyPress
         Try
             If ListDirectoryFile2.SelectedItems.Count > 0 Then
-                Clipboard.Clear()
 
                 If ModifierKeys = Keys.Control AndAlso Asc(e.KeyChar) = 3 Then
+                    Clipboard.Clear()
                     Dim theString As String = Nothing
                     For i As Integer = 0 To ListDirectoryFile2.SelectedItems(0).SubItems.Count - 1
                         theString &= ListDirectoryFile2.SelectedItems(0).SubItems(i).Text & " "
@@ -540,6 +540,7 @@ Partial Public Class MainForm
                 End If
             End If
         Catch ex As Exception
+            AddError("Copying comparison row to clipboard operation failed.", ex, Nothing, Nothing)
         End Try
     End Sub
 
@@ -590,15 +591,15 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Same copy rule as the other lists: only the first selected row is copied, and the clipboard
-    ''' is cleared on any key press.
+    ''' Same copy rule as the other lists: only the first selected row is copied, and only Ctrl+C
+    ''' clears the clipboard.
     ''' </summary>
     Private Sub ListExtensionCounter_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ListExtensionCounter.KeyPress
         Try
             If ListExtensionCounter.SelectedItems.Count > 0 Then
-                Clipboard.Clear()
 
                 If ModifierKeys = Keys.Control AndAlso Asc(e.KeyChar) = 3 Then
+                    Clipboard.Clear()
                     Dim theString As String = Nothing
                     For i As Integer = 0 To ListExtensionCounter.SelectedItems(0).SubItems.Count - 1
                         theString &= ListExtensionCounter.SelectedItems(0).SubItems(i).Text & " "
@@ -607,6 +608,7 @@ Partial Public Class MainForm
                 End If
             End If
         Catch ex As Exception
+            AddError("Copying statistics row to clipboard operation failed.", ex, Nothing, Nothing)
         End Try
     End Sub
 

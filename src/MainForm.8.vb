@@ -10,12 +10,10 @@ Partial Public Class MainForm
     Private Sub ListError_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ListError.KeyPress
         Try
             If ListError.SelectedItems.Count > 0 Then
-                ' The clipboard is cleared on any key press while a row is selected, before the
-                ' Ctrl-C test.
-                Clipboard.Clear()
                 ' Ctrl+C arrives as character code 3. ModifierKeys must equal Control exactly, so
-                ' Ctrl+Shift+C does not copy.
+                ' Ctrl+Shift+C does not copy. Only a copy clears the clipboard.
                 If Control.ModifierKeys = Keys.Control AndAlso Asc(e.KeyChar) = 3 Then ' CTRL-C
+                    Clipboard.Clear()
                     Dim SelectionText As String = Nothing
                     ' Only the first selected row is copied. Its sub-items are joined with spaces,
                     ' and Trim drops the trailing one.
@@ -26,6 +24,7 @@ Partial Public Class MainForm
                 End If
             End If
         Catch ex As Exception
+            CommonDataManagement.AddError("Copying error row to clipboard operation failed.", ex, Nothing, Nothing)
         End Try
     End Sub
 

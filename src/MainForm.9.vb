@@ -517,8 +517,7 @@ Partial Public Class MainForm
             If ListDirectoryInfo.SelectedItems.Count > 0 Then
                 ' Asc 3 is the control character that Ctrl+C produces. ModifierKeys must equal
                 ' Control alone, so Ctrl+Shift+C is ignored. Only the first selected row is
-                ' copied, its columns joined by spaces, and clipboard errors are dropped without
-                ' logging.
+                ' copied, its columns joined by spaces.
                 If (Control.ModifierKeys = Keys.Control) AndAlso (Asc(e.KeyChar) = 3) Then
                     Clipboard.Clear()
                     Dim clipboardText = ""
@@ -529,6 +528,7 @@ Partial Public Class MainForm
                 End If
             End If
         Catch ex As Exception
+            AddError("Copying folder information row to clipboard operation failed.", ex, Nothing, Nothing)
         End Try
     End Sub
 

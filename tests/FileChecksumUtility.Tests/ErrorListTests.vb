@@ -15,6 +15,11 @@ Public Class ErrorListTests
                          Dim theError As ListViewItem = theForm.ListError.Items(0)
                          Assert.Matches("^\d\d:\d\d:\d\d$", theError.Text)
                          Assert.Contains(theFolder, theError.SubItems(1).Text)
+                         ' A key other than Ctrl+C leaves the clipboard as it was.
+                         Clipboard.SetText("kept")
+                         theError.Selected = True
+                         PressKey(theForm.ListError, "a"c)
+                         Assert.Equal("kept", Clipboard.GetText())
 
                          AnswerSaveAs(theExport)
                          theForm.ToolErrorExport.PerformClick()

@@ -21,6 +21,9 @@ Public Class FileActionTests
                          Application.DoEvents()
                          theForm.ListDirectoryFile.SelectedItems.Clear()
                          ItemOf(theForm.ListDirectoryFile, "d.txt").Selected = True
+                         Clipboard.SetText("kept")
+                         PressKey(theForm.ListDirectoryFile, "a"c)
+                         Assert.Equal("kept", Clipboard.GetText())
                          AnswerSaveAs(theCopy)
                          theForm.ToolButtonCopy.PerformClick()
                          Assert.Equal("different", File.ReadAllText(theCopy))

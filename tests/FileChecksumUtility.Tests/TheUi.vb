@@ -94,6 +94,11 @@ Friend Module TheUi
         Return CStr(theBox.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(theBox))
     End Function
 
+    ''' <summary>Types one character into the control, as a key press reaches it.</summary>
+    Friend Sub PressKey(ByVal theControl As Control, ByVal theKey As Char)
+        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(theControl, {New KeyPressEventArgs(theKey)})
+    End Sub
+
     Friend Function AllControls(ByVal theParent As Control) As IEnumerable(Of Control)
         Return theParent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
     End Function
