@@ -6,8 +6,8 @@ Imports Microsoft.Win32
 Public Module DirectoryInformaion
 
     ''' <summary>
-    ''' Shared by every ClassDirectoryInfo. It is created from the first path assigned and then
-    ''' reused, so later paths use that drive's sizes.
+    ''' Shared by every ClassDirectoryInfo. It is created from the first path assigned and made
+    ''' again when a path on another drive is assigned.
     ''' </summary>
     Private DiskDriveInfo As ClassDriveInfo = Nothing
 
@@ -99,8 +99,8 @@ Public Module DirectoryInformaion
             Set(ByVal value As String)
                 Try
                     _Path = value
-                    ' Only the first path ever assigned creates the drive information.
-                    If DiskDriveInfo Is Nothing Then DiskDriveInfo = New ClassDriveInfo(value)
+                    ' The drive letter is the path's first character, as ClassDriveInfo reduces it.
+                    If DiskDriveInfo Is Nothing OrElse DiskDriveInfo.DriveLetter <> Left(value, 1) Then DiskDriveInfo = New ClassDriveInfo(value)
                 Catch ex As Exception
 
                 End Try

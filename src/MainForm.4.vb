@@ -454,10 +454,14 @@ Partial Public Class MainForm
             ' itself is not read.
             SHGetFileInfo(System.IO.Path.GetExtension(theFile), &H80, SHinfo, Convert.ToUInt32(Marshal.SizeOf(SHinfo)), Convert.ToUInt32(&H111))
             ' If the call fails to fill hIcon, FromHandle throws, and the Catch returns Nothing.
-            result = Icon.FromHandle(SHinfo.hIcon).ToBitmap
+            ' The bitmap is a copy, so the Icon and the shell's handle are released after it.
+            Using theIcon As Icon = Icon.FromHandle(SHinfo.hIcon)
+                result = theIcon.ToBitmap
+            End Using
         Catch ex As Exception
             AddError("Getting file icon operation failed: " & theFile, ex, Nothing, Nothing)
         Finally
+            If SHinfo.hIcon <> IntPtr.Zero Then DestroyIcon(SHinfo.hIcon)
             SHinfo = Nothing
         End Try
         Return result
@@ -470,8 +474,10 @@ Partial Public Class MainForm
             Try
                 ' The key is the extension under HKEY_CLASSES_ROOT, read for its default value. A
                 ' missing key makes OpenSubKey return Nothing, and the resulting exception falls
-                ' through to the fallback.
-                result = StrConv(My.Computer.Registry.ClassesRoot.OpenSubKey(fileType, False).GetValue("").ToString(), VbStrConv.ProperCase)
+                ' through to the fallback. The key is closed once read.
+                Using theKey As Microsoft.Win32.RegistryKey = My.Computer.Registry.ClassesRoot.OpenSubKey(fileType, False)
+                    result = StrConv(theKey.GetValue("").ToString(), VbStrConv.ProperCase)
+                End Using
             Catch ex As Exception
                 ' Fallback built from the extension alone. For example, "report.PDF" gives "Pdf",
                 ' and the lines below make it "Pdf File".

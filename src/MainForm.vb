@@ -10,6 +10,11 @@ Partial Public Class MainForm
     Private Shared Function SHGetFileInfo(ByVal pszPath As String, ByVal dwFileAttributes As UInt32, ByRef psfi As SHFILEINFO, ByVal cbFileInfo As UInt32, ByVal uFlags As UInt32) As IntPtr
     End Function
 
+    'User32.dll releases the icon handle that SHGetFileInfo gives
+    <System.Runtime.InteropServices.DllImport("User32.dll", EntryPoint:="DestroyIcon")> _
+    Private Shared Function DestroyIcon(ByVal hIcon As IntPtr) As Boolean
+    End Function
+
     ''' <summary>
     ''' If both tables go into the same DataSet, these two names must stay different, because
     ''' DataTableCollection rejects a second table whose name is already present.
