@@ -172,8 +172,8 @@ Public NotInheritable Class AboutForm
                         With CType(_AssemblyAttrib, System.Runtime.InteropServices.ComCompatibleVersionAttribute)
                             _AssemblyAttribValueContents = .MajorVersion _
                                     & "." & .MinorVersion _
-                                    & "." & .RevisionNumber _
-                                    & "." & .BuildNumber
+                                    & "." & .BuildNumber _
+                                    & "." & .RevisionNumber
                         End With
 
 
@@ -572,6 +572,8 @@ Public NotInheritable Class AboutForm
 
     Private Sub LoadingCompleted() Handles _theWebBrowser.DocumentCompleted
         Dim DisplayReleaseWebpage As Boolean = False
+        ' Set once a release number is read, so an error page or a failure is not shown as Ok.
+        Dim ReleaseChecked As Boolean = False
 
         Try
             If InStr(_theWebBrowser.DocumentTitle, "404") > 0 Then Exit Sub
@@ -580,6 +582,7 @@ Public NotInheritable Class AboutForm
             Dim _bodyText As String = _theWebBrowser.Document.Body.InnerText
             If Len(_bodyText) <= 0 Then Exit Sub
             Dim _words As String() = Split(_bodyText, ".")
+            ReleaseChecked = True
             If _words.Length > 0 Then
                 ' Val reads leading digits and gives 0 for non-numeric text, so a body that is not
                 ' a version counts as lower than any major version of 1 or more.
@@ -622,6 +625,7 @@ Public NotInheritable Class AboutForm
             End If
 
         Catch ex As Exception
+            ReleaseChecked = False
             MsgBox("Loading release web page operation failed." & Environment.NewLine _
                    & Environment.NewLine & "Source: " & ex.Source _
                    & Environment.NewLine & "Message: " & ex.Message, MsgBoxStyle.Critical, Me.Text)
@@ -634,7 +638,7 @@ Public NotInheritable Class AboutForm
                 Else
                     System.Diagnostics.Process.Start(ThePreferences.cHttps & ThePreferences.cWebSite & "/FileChecksumUtility/index-EN.html#download")
                 End If
-            Else
+            ElseIf ReleaseChecked Then
                 MsgBox(LabelProductName.Text & Environment.NewLine & LabelVersion.Text & " = Ok" _
                        , MsgBoxStyle.Information, UpdateButton.Text)
             End If

@@ -178,7 +178,7 @@ Public Module GetFileHash
         Try
             If File.Exists(theFile) = True Then
                 '--- Open file for reading
-                objStream = File.Open(theFile, FileMode.Open, FileAccess.Read)
+                objStream = File.Open(theFile, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
                 If Not objStream Is Nothing Then
                     Dim objCSP As New SHA1CryptoServiceProvider
                     '--- Hash contents of this stream
@@ -223,7 +223,7 @@ Public Module GetFileHash
         Try
             If File.Exists(theFile) = True Then
                 '--- Open file for reading
-                objStream = File.Open(theFile, FileMode.Open, FileAccess.Read)
+                objStream = File.Open(theFile, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
                 If Not objStream Is Nothing Then
                     Dim objCSP As New MD5CryptoServiceProvider
                     '--- Hash contents of this stream

@@ -296,7 +296,7 @@ Partial Public Class MainForm
                         End If
                     End If
                     ' Child files & directories
-                    If GetSortedList(theTable, FolderNode1) = False Then Exit For
+                    If GetSortedList(theTable, FolderNode1) = False Then Return False
                 Next
             Next
 
