@@ -271,11 +271,13 @@ Public Module LanguageResourcesManagement
     Public Sub CollectControls()
 
         Dim aLang As LocalizationMgnt = Nothing
+        Dim f As MainForm = Nothing
         Try
             aLang = New LocalizationMgnt()
 
-            ' This instance is only read for its designer texts and is never shown.
-            Dim f As MainForm = New MainForm
+            ' This instance is only read for its designer texts, is never shown, and is
+            ' disposed at the end.
+            f = New MainForm
 
             If aLang IsNot Nothing Then
                 ' Writes the window title into table 0. The table at lastIdTable is then
@@ -293,6 +295,7 @@ Public Module LanguageResourcesManagement
         Catch ex As Exception
             AddError("Collecting Form's controls list operation failed.", ex)
         Finally
+            If f IsNot Nothing Then f.Dispose()
             aLang = Nothing
         End Try
 

@@ -207,7 +207,7 @@ Partial Public Class MainForm
         Try
             Application.OpenForms.Item(0).Cursor = Cursors.WaitCursor
 
-            If ListDirectoryFile.SelectedItems.Count > 0 And ListDirectoryFile.SelectedItems(0).Tag IsNot Nothing Then
+            If ListDirectoryFile.SelectedItems.Count > 0 AndAlso ListDirectoryFile.SelectedItems(0).Tag IsNot Nothing Then
                 TextFile.Text = ListDirectoryFile.SelectedItems(0).Tag
 
                 If System.IO.File.Exists(TextFile.Text) Then

@@ -101,8 +101,8 @@ Partial Public Class MainForm
 
 		Try
 
-			' Get default folder
-			theDefaultDirectory = My.Application.Info.DirectoryPath
+			' Get default folder, ending with a separator as MyDocumentsDir does
+			theDefaultDirectory = GetFileHash.CheckPath(My.Application.Info.DirectoryPath)
 
 			If CheckUsingMyDocuments.Checked And Len(MyDocumentsDir) > 0 Then
 				theDefaultDirectory = MyDocumentsDir
@@ -133,10 +133,9 @@ Partial Public Class MainForm
 			If theStream IsNot Nothing Then theStream.Close()
 			theStream = Nothing
 
-			' GetDirectoryName is applied to both sides. The comparison therefore matches a
-			' file saved inside the default folder only when that folder path ends with a
-			' separator. Resources are reloaded only when an earlier failed load left the list
-			' disabled.
+			' GetDirectoryName is applied to both sides, and the default folder ends with a
+			' separator, so a file saved inside that folder matches. Resources are reloaded only
+			' when an earlier failed load left the list disabled.
 			If Not ListLanguageSelection.Enabled AndAlso Path.GetDirectoryName(theExportFile) = Path.GetDirectoryName(theDefaultDirectory) Then
 				ListLanguageSelection.Enabled = LoadLanguageResources(Split(ListLanguageSelection.SelectedItem.ToString, "/")(0).Trim, theDefaultDirectory)
 			End If
@@ -327,9 +326,9 @@ Partial Public Class MainForm
 	''' <returns>TXT value (checksum values).</returns>
 	Private Function GetTxtValue() As String
 
-		' The result starts as a single space, not empty. An unknown view or an empty
-		' selection therefore returns " ", and the length test below adds a line break before
-		' every column, including the first.
+		' The result starts as a single space, not empty, so an unknown view or an empty
+		' selection returns " ". It is emptied before the selected rows are added, so the
+		' length test below adds a line break before every column but the first.
 		GetTxtValue = " "
 
 		Try
@@ -358,6 +357,7 @@ Partial Public Class MainForm
 				End Select
 
 				If theContainerHashView.SelectedItems.Count > 0 Then
+					GetTxtValue = Nothing
 
 					' Get data exported
 					For Each theItem As ListViewItem In theContainerHashView.SelectedItems

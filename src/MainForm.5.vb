@@ -24,7 +24,10 @@ Partial Public Class MainForm
             TextRIPEMD160.Text = Nothing
 
             PictureIconFile.Visible = False
+            ' The previous icon is released once it is no longer shown.
+            Dim thePreviousIcon As Image = PictureIconFile.Image
             PictureIconFile.Image = Nothing
+            If thePreviousIcon IsNot Nothing Then thePreviousIcon.Dispose()
 
             TextFile.BackColor = SystemColors.Window
             ListFileDetail.Groups.Clear()
@@ -167,8 +170,10 @@ Partial Public Class MainForm
                 End If
 
                 ' Runs only for an existing file; an extraction failure is caught below and logged
-                ' as a checksum failure.
-                PictureIconFile.Image = Icon.ExtractAssociatedIcon(TextFile.Text).ToBitmap
+                ' as a checksum failure. The bitmap is a copy, so the icon is released after it.
+                Using theIcon As Icon = Icon.ExtractAssociatedIcon(TextFile.Text)
+                    PictureIconFile.Image = theIcon.ToBitmap
+                End Using
 
                 If PictureIconFile.Image IsNot Nothing Then PictureIconFile.Visible = True
 
