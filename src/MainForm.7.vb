@@ -441,7 +441,6 @@ Partial Public Class MainForm
     Private Sub ListFileDetail_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ListFileDetail.KeyPress
         Try
             If ListFileDetail.SelectedItems.Count > 0 Then
-
                 If ModifierKeys = Keys.Control AndAlso Asc(e.KeyChar) = 3 Then
                     Clipboard.Clear()
                     Dim theString As String = Nothing
@@ -529,7 +528,6 @@ Partial Public Class MainForm
     Private Sub ListDirectoryFile2_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ListDirectoryFile2.KeyPress
         Try
             If ListDirectoryFile2.SelectedItems.Count > 0 Then
-
                 If ModifierKeys = Keys.Control AndAlso Asc(e.KeyChar) = 3 Then
                     Clipboard.Clear()
                     Dim theString As String = Nothing
@@ -597,7 +595,6 @@ Partial Public Class MainForm
     Private Sub ListExtensionCounter_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ListExtensionCounter.KeyPress
         Try
             If ListExtensionCounter.SelectedItems.Count > 0 Then
-
                 If ModifierKeys = Keys.Control AndAlso Asc(e.KeyChar) = 3 Then
                     Clipboard.Clear()
                     Dim theString As String = Nothing
