@@ -12,7 +12,7 @@ Public Module DirectoryInformaion
     Private DiskDriveInfo As ClassDriveInfo = Nothing
 
     ''' <summary>Get formatted string of a number of bytes (or of items when no unit is added)</summary>
-    Friend Function FormatBytesText(ByVal bytes As Long, Optional ByVal addUnity As Boolean = True) As String
+    Friend Function FormatBytesText(ByVal bytes As Long, Optional ByVal addUnit As Boolean = True) As String
         ' This text is returned for zero or negative values, for values of 1024^5 and above, and
         ' when formatting fails.
         FormatBytesText = My.Forms.MainForm.GetMessage("MsgLabel41")
@@ -21,15 +21,15 @@ Public Module DirectoryInformaion
             ' Below 1024^2 the result is rounded to whole units: 1536 bytes -> 1.5 -> "2" with the
             ' MsgLabel4 unit. From 1024^2 up two decimals are kept: 5242880 -> "5.00".
             If bytes < Math.Pow(1024, 1) Then
-                FormatBytesText = (bytes / Math.Pow(1024, 0)).ToString("N0") & CStr(IIf(addUnity, " " & My.Forms.MainForm.GetMessage("MsgLabel3"), ""))
+                FormatBytesText = (bytes / Math.Pow(1024, 0)).ToString("N0") & CStr(IIf(addUnit, " " & My.Forms.MainForm.GetMessage("MsgLabel3"), ""))
             ElseIf bytes < Math.Pow(1024, 2) Then
-                FormatBytesText = (bytes / Math.Pow(1024, 1)).ToString("N0") & CStr(IIf(addUnity, " " & My.Forms.MainForm.GetMessage("MsgLabel4"), ""))
+                FormatBytesText = (bytes / Math.Pow(1024, 1)).ToString("N0") & CStr(IIf(addUnit, " " & My.Forms.MainForm.GetMessage("MsgLabel4"), ""))
             ElseIf bytes < Math.Pow(1024, 3) Then
-                FormatBytesText = (bytes / Math.Pow(1024, 2)).ToString("N2") & CStr(IIf(addUnity, " " & My.Forms.MainForm.GetMessage("MsgLabel5"), ""))
+                FormatBytesText = (bytes / Math.Pow(1024, 2)).ToString("N2") & CStr(IIf(addUnit, " " & My.Forms.MainForm.GetMessage("MsgLabel5"), ""))
             ElseIf bytes < Math.Pow(1024, 4) Then
-                FormatBytesText = (bytes / Math.Pow(1024, 3)).ToString("N2") & CStr(IIf(addUnity, " " & My.Forms.MainForm.GetMessage("MsgLabel6"), ""))
+                FormatBytesText = (bytes / Math.Pow(1024, 3)).ToString("N2") & CStr(IIf(addUnit, " " & My.Forms.MainForm.GetMessage("MsgLabel6"), ""))
             ElseIf bytes < Math.Pow(1024, 5) Then
-                FormatBytesText = (bytes / Math.Pow(1024, 4)).ToString("N2") & CStr(IIf(addUnity, " " & My.Forms.MainForm.GetMessage("MsgLabel7"), ""))
+                FormatBytesText = (bytes / Math.Pow(1024, 4)).ToString("N2") & CStr(IIf(addUnit, " " & My.Forms.MainForm.GetMessage("MsgLabel7"), ""))
             End If
         Catch ex As Exception
 

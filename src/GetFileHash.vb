@@ -37,7 +37,7 @@ Public Module GetFileHash
                 sPath &= sChar
             End If
         Catch ex As Exception
-            AddError(("Checking path operation failed: " & ex.Message), ex)
+            AddError("Checking path operation failed: " & ex.Message, ex)
         Finally
             ' Set in Finally so that, even after a failure, the caller gets the trimmed path
             ' as far as it was processed.
@@ -80,7 +80,7 @@ Public Module GetFileHash
         Catch ex As Exception
             ' With displayErr False the failure is silent. Either way the caller receives
             ' Nothing.
-            If displayErr Then AddError(("Getting RIPEMD160 hash value on file operation failed."), ex, theFile, objErrList)
+            If displayErr Then AddError("Getting RIPEMD160 hash value on file operation failed.", ex, theFile, objErrList)
         Finally
             ' The stream is closed in Finally, so the file handle is released on success and
             ' on failure alike.
@@ -118,7 +118,7 @@ Public Module GetFileHash
                 End If
             End If
         Catch ex As Exception
-            If displayErr Then AddError(("Getting SHA512 hash value on file operation failed."), ex, theFile, objErrList)
+            If displayErr Then AddError("Getting SHA512 hash value on file operation failed.", ex, theFile, objErrList)
         Finally
             If objStream IsNot Nothing Then objStream.Close()
             objStream = Nothing
@@ -154,7 +154,7 @@ Public Module GetFileHash
                 End If
             End If
         Catch ex As Exception
-            If displayErr Then AddError(("Getting SHA256 hash value on file operation failed."), ex, theFile, objErrList)
+            If displayErr Then AddError("Getting SHA256 hash value on file operation failed.", ex, theFile, objErrList)
         Finally
             If objStream IsNot Nothing Then objStream.Close()
             objStream = Nothing
@@ -199,7 +199,7 @@ Public Module GetFileHash
                 End If
             End If
         Catch ex As Exception
-            If displayErr Then AddError(("Getting SHA1 hash value on file operation failed."), ex, theFile, objErrList)
+            If displayErr Then AddError("Getting SHA1 hash value on file operation failed.", ex, theFile, objErrList)
         Finally
             If objStream IsNot Nothing Then objStream.Close()
             objStream = Nothing
@@ -242,7 +242,7 @@ Public Module GetFileHash
                 End If
             End If
         Catch ex As Exception
-            If displayErr Then AddError(("Getting MD5 hash value on file operation failed."), ex, theFile, objErrList)
+            If displayErr Then AddError("Getting MD5 hash value on file operation failed.", ex, theFile, objErrList)
         Finally
             If objStream IsNot Nothing Then objStream.Close()
             objStream = Nothing

@@ -5,10 +5,6 @@ Imports System.Runtime.InteropServices
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-#Region "Tool Bar"
-
-#End Region
-
     ''' <summary>
     ''' New delegate to display the files/folder information when an info is modified/added
     ''' </summary>

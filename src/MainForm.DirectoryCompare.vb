@@ -5,10 +5,6 @@ Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
 
-#Region "Declarations"
-
-#End Region
-
 #Region "Directory Compare"
 
     ''' <summary>

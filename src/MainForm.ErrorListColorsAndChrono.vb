@@ -265,7 +265,7 @@ Partial Public Class MainForm
     ''' otherwise.
     ''' </summary>
     Private Function GetSortedList(ByRef theTable As DataTable, ByVal rootNode As TreeNode) As Boolean
-        Dim Failure As Boolean = True
+        Dim Succeeded As Boolean = True
 
         Try
             ' Load level 0 & 1 (childs are sorted in next call)
@@ -302,10 +302,10 @@ Partial Public Class MainForm
 
         Catch ex As Exception
             CommonDataManagement.AddError("Unable to sort Tree information by content size: " & rootNode.Text, ex, Nothing, Nothing)
-            Failure = False
+            Succeeded = False
         End Try
 
-        Return Failure
+        Return Succeeded
     End Function
 
 End Class

@@ -7,10 +7,6 @@ Imports System.Runtime.InteropServices
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-#Region "Local variables/definitions declaration"
-
-#End Region
-
 #Region "Export file data"
 
     Private Sub ToolButtonExportHTML_Click(sender As Object, e As EventArgs) Handles ToolButtonExportHTML.Click

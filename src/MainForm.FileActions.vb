@@ -9,8 +9,6 @@ Imports File_Checksum_Utility.MainForm
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    'Required by the Windows Form Designer
-
     ''' <summary>
     ''' Writes the header row and then every error row as semicolon-separated text. Cells are
     ''' written as they stand, so a semicolon inside a message shifts the columns that follow it.

@@ -6,8 +6,6 @@ Imports File_Checksum_Utility.GetFileHash
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    ' Data set to manipulate and build tables
-
     ' Calculate file checksum
     Private Sub TextFile_TextChanged(sender As Object, e As EventArgs) Handles TextFile.TextChanged
 

@@ -19,10 +19,6 @@ Imports StatusStrip = System.Windows.Forms.StatusStrip
 Partial Public Class MainForm
     Inherits Form
 
-#Region "Windows Form Designer generated code "
-
-#End Region
-
     ''' <summary>
     ''' Fills LabelDirInfoPath and ListDirectoryInfo for one tree node. A node with no Tag is a
     ''' volume and its first child is the volume's top folder; any other node carries its
@@ -358,7 +354,7 @@ Partial Public Class MainForm
             If subNode.Tag Is Nothing Then Exit Function
             ' For a volume, subNode is the top folder, so the ranking covers the whole volume; for
             ' a folder it is the folder itself.
-            currentDirInfo = CType(subNode.Tag, DirectoryInformaion.ClassDirectoryInfo)    ' Treeviews store the items (entiies) in the Tag object. So currentDirInfo contains the metadata we want to crete the ListViewDirectointosContent
+            currentDirInfo = CType(subNode.Tag, DirectoryInformaion.ClassDirectoryInfo)    ' Treeviews store the items (entiies) in the Tag object. So currentDirInfo contains the metadata we want to crete the ListViewDirectoriesContent
 
             ' The ListViewDirectoriesContent object is used to store the top folders as well as the directories that make up most of the space. It fills the software's listview components.
             ' In the ListViewDirectoriesContent we store in a column whether the information is a file, Subdirectory, or top level directory along with its path, size in bytes, formatted size and percentage of the directory in which it is included.
@@ -401,13 +397,13 @@ Partial Public Class MainForm
                         ' carry a Tag, so other rows do nothing on double-click.
                         listItem.Tag = row.Item("Path").ToString()
                         listItem.ToolTipText = row.Item("Path").ToString()
-                        listItem.SubItems.Add(DirectoryInformaion.FormatBytesText(CType(row.Item("Size").ToString(), Long), True))
-                        listItem.SubItems.Add(FormatNumString(CType(row.Item("Size").ToString(), Long), True))
+                        listItem.SubItems.Add(DirectoryInformaion.FormatBytesText(CLng(row.Item("Size")), True))
+                        listItem.SubItems.Add(FormatNumString(CLng(row.Item("Size")), True))
                         ' Ranking percentages are against the shown folder's CumulativeBytes, not
                         ' the drive, so a 3 GB subfolder under a 12 GB folder shows 0.25. "/" on
                         ' two Long values yields a Double, so a zero total gives NaN or Infinity
                         ' instead of throwing.
-                        listItem.SubItems.Add(FormatPercent((CType(row.Item("Size"), Long)) / currentDirInfo.CumulativeBytes))
+                        listItem.SubItems.Add(FormatPercent(CLng(row.Item("Size")) / currentDirInfo.CumulativeBytes))
                     End If
                 Next
             End If
