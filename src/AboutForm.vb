@@ -77,7 +77,7 @@ Public NotInheritable Class AboutForm
             AssemblyBuildDate = _BuildDate
 
         Catch ex As Exception
-            Call CommonDataManagement.AddError("AboutFCU- building date assembly operation failed.", Nothing, Nothing, Nothing)
+            Call CommonDataManagement.AddError(InfoLabel & "- building date assembly operation failed.", Nothing, Nothing, Nothing)
         End Try
 
     End Function
@@ -251,7 +251,7 @@ Public NotInheritable Class AboutForm
             AssemblyAttribs = AttribCollection
 
         Catch ex As Exception
-            Call CommonDataManagement.AddError("AboutFCU- getting assembly attributes operation failed.", Nothing, Nothing, Nothing)
+            Call CommonDataManagement.AddError(InfoLabel & "- getting assembly attributes operation failed.", Nothing, Nothing, Nothing)
         End Try
 
     End Function
@@ -288,7 +288,7 @@ Public NotInheritable Class AboutForm
             lvw.Items.Add(item)
 
         Catch ex As Exception
-            Call CommonDataManagement.AddError("AboutFCU- adding values to listview operation failed.", Nothing, Nothing, Nothing)
+            Call CommonDataManagement.AddError(InfoLabel & "- adding values to listview operation failed.", Nothing, Nothing, Nothing)
         End Try
 
     End Sub
@@ -323,7 +323,7 @@ Public NotInheritable Class AboutForm
             Populate(AppInfoListView, "RIPMED160", GetFileHash.GetHashFileRIPEMD160(GetFileHash.CheckPath(currentDomain.SetupInformation.ApplicationBase, Nothing) & currentDomain.SetupInformation.ApplicationName, Nothing, False))
 
         Catch ex As Exception
-            Call CommonDataManagement.AddError("AboutFCU- adding application information operation failed.", Nothing, Nothing, Nothing)
+            Call CommonDataManagement.AddError(InfoLabel & "- adding application information operation failed.", Nothing, Nothing, Nothing)
         End Try
 
     End Sub
@@ -339,7 +339,7 @@ Public NotInheritable Class AboutForm
             ' is not found, FindStringExact returns -1 and nothing is selected.
             AssemblyNamesComboBox.SelectedIndex = AssemblyNamesComboBox.FindStringExact(_EntryAssemblyName)
         Catch ex As Exception
-            Call CommonDataManagement.AddError("AboutFCU- adding assembly information operation failed.", Nothing, Nothing, Nothing)
+            Call CommonDataManagement.AddError(InfoLabel & "- adding assembly information operation failed.", Nothing, Nothing, Nothing)
         End Try
     End Sub
 
@@ -384,7 +384,7 @@ Public NotInheritable Class AboutForm
             AssemblyNamesComboBox.Items.Add(assemblyName)
 
         Catch ex As Exception
-            Call CommonDataManagement.AddError("AboutFCU- adding assembly summary operation failed.", Nothing, Nothing, Nothing)
+            Call CommonDataManagement.AddError(InfoLabel & "- adding assembly summary operation failed.", Nothing, Nothing, Nothing)
         End Try
 
     End Sub
@@ -405,7 +405,7 @@ Public NotInheritable Class AboutForm
             _EntryAssemblyAttrib = _EntryAssemblyAttribCollection(strName).ToString
 
         Catch ex As Exception
-            Call CommonDataManagement.AddError("AboutFCU- retrieving assembly value operation failed.", Nothing, Nothing, Nothing)
+            Call CommonDataManagement.AddError(InfoLabel & "- retrieving assembly value operation failed.", Nothing, Nothing, Nothing)
         End Try
 
         Return _EntryAssemblyAttrib
@@ -426,7 +426,7 @@ Public NotInheritable Class AboutForm
             Next
 
         Catch ex As Exception
-            Call CommonDataManagement.AddError("AboutFCU- adding assembly details operation failed.", Nothing, Nothing, Nothing)
+            Call CommonDataManagement.AddError(InfoLabel & "- adding assembly details operation failed.", Nothing, Nothing, Nothing)
         End Try
 
     End Sub
@@ -448,7 +448,7 @@ Public NotInheritable Class AboutForm
             Next
 
         Catch ex As Exception
-            Call CommonDataManagement.AddError("AboutFCU- matching assembly name operation failed.", Nothing, Nothing, Nothing)
+            Call CommonDataManagement.AddError(InfoLabel & "- matching assembly name operation failed.", Nothing, Nothing, Nothing)
         End Try
 
         Return _MatchAssemblyByName
@@ -466,7 +466,7 @@ Public NotInheritable Class AboutForm
             End If
 
         Catch ex As Exception
-            Call CommonDataManagement.AddError("AboutFCU- double clicking on list operation failed.", Nothing, Nothing, Nothing)
+            Call CommonDataManagement.AddError(InfoLabel & "- double clicking on list operation failed.", Nothing, Nothing, Nothing)
         End Try
 
     End Sub
@@ -478,7 +478,7 @@ Public NotInheritable Class AboutForm
             PopulateAssemblyDetails(MatchAssemblyByName(strAssemblyName), AssemblyDetailsListView)
 
         Catch ex As Exception
-            Call CommonDataManagement.AddError("AboutFCU- selecting list item operation failed.", Nothing, Nothing, Nothing)
+            Call CommonDataManagement.AddError(InfoLabel & "- selecting list item operation failed.", Nothing, Nothing, Nothing)
         End Try
 
     End Sub
@@ -501,7 +501,7 @@ Public NotInheritable Class AboutForm
             AssemblyInfoListView.ListViewItemSorter = New ListViewItemComparer(intClickedColumn)
 
         Catch ex As Exception
-            Call CommonDataManagement.AddError("AboutFCU- clicking column list operation failed.", Nothing, Nothing, Nothing)
+            Call CommonDataManagement.AddError(InfoLabel & "- clicking column list operation failed.", Nothing, Nothing, Nothing)
         End Try
 
     End Sub
@@ -514,7 +514,7 @@ Public NotInheritable Class AboutForm
             End If
 
         Catch ex As Exception
-            Call CommonDataManagement.AddError("AboutFCU- selecting index tab operation failed.", Nothing, Nothing, Nothing)
+            Call CommonDataManagement.AddError(InfoLabel & "- selecting index tab operation failed.", Nothing, Nothing, Nothing)
         End Try
 
     End Sub
