@@ -333,10 +333,11 @@ Partial Public Class MainForm
 
             Application.OpenForms(0).Cursor = Cursors.WaitCursor
 
-            For Each item As ListViewItem In ListDirectoryFile.Items
+            ' The items are walked from the last one, so a removal never skips the item after it.
+            For i As Integer = ListDirectoryFile.Items.Count - 1 To 0 Step -1
                 ' Items keeping the list's own background colour are treated as non-duplicates and
                 ' removed.
-                If item.BackColor = ListDirectoryFile.BackColor Then ListDirectoryFile.Items.Remove(item)
+                If ListDirectoryFile.Items(i).BackColor = ListDirectoryFile.BackColor Then ListDirectoryFile.Items.RemoveAt(i)
             Next
 
             ' Once only duplicates remain, a second pass would change nothing, so the button is

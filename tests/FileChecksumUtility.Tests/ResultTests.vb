@@ -45,6 +45,10 @@ Public Class ResultTests
     <Fact>
     Public Sub DuplicatesOnlyKeepsTheColouredRows()
         Dim theFolder As String = NewScanFolder()
+        ' Two files with no duplicate in a folder of their own are listed one after the other.
+        Directory.CreateDirectory(Path.Combine(theFolder, "solo"))
+        File.WriteAllText(Path.Combine(theFolder, "solo", "e.txt"), "one")
+        File.WriteAllText(Path.Combine(theFolder, "solo", "f.txt"), "two")
         WithMainForm(Sub(theForm)
                          ScanFolder(theForm, theFolder)
                          theForm.ToolButtonDuplicateResult.PerformClick()
