@@ -125,6 +125,13 @@ Partial Public Class MainForm
 
         Try
             If System.IO.File.Exists(thePreviousFile) Then
+                ' Paths that are equal ignoring case are refused. Otherwise the file would replace
+                ' itself and lose its content.
+                If UCase(thePreviousFile) = UCase(theNewFile) Then
+                    CommonDataManagement.AddError("Unable to move source file to the same filename location: " & theNewFile, Nothing, Nothing, Nothing)
+                    Exit Try
+                End If
+
                 ' The True argument replaces an existing destination. The result is False when the
                 ' source does not exist.
                 FileIO.FileSystem.MoveFile(thePreviousFile, theNewFile, True)

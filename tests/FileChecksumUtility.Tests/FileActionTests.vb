@@ -34,6 +34,16 @@ Public Class FileActionTests
                          Assert.False(File.Exists(Path.Combine(theFolder, "sub", "d.txt")))
                          Assert.Equal(theRenamed, ItemOf(theForm.ListDirectoryFile, "renamed.txt").Tag)
 
+                         ' Renamed to its own name, after the overwrite question: the file keeps its
+                         ' content and its row, and the refused move is reported.
+                         AnswerSaveAs(theRenamed, Sub() AnswerDialog(Sub(theQuestion)
+                                                                         AnswerDialog(Sub(theError) ClickButton(theError, "OK"))
+                                                                         ClickButton(theQuestion, "OK")
+                                                                     End Sub))
+                         theForm.ToolButtonRename.PerformClick()
+                         Assert.Equal("different", File.ReadAllText(theRenamed))
+                         Assert.Equal(theRenamed, ItemOf(theForm.ListDirectoryFile, "renamed.txt").Tag)
+
                          AnswerDialog(Sub(theBox) ClickButton(theBox, "Yes"))
                          theForm.ToolButtonDelete.PerformClick()
                          Assert.False(File.Exists(theRenamed))

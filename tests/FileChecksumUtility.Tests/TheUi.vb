@@ -56,13 +56,13 @@ Friend Module TheUi
     End Sub
 
     ''' <summary>
-    ''' Answers the next dialog or message box that opens over the main window, from a timer on
-    ''' the window's thread, the way a user would.
+    ''' Answers the next dialog or message box that opens over the main window, the newest when
+    ''' one opens over another, from a timer on the window's thread, the way a user would.
     ''' </summary>
     Friend Sub AnswerDialog(ByVal theAnswer As Action(Of Form))
         Dim theTimer As New System.Windows.Forms.Timer With {.Interval = 200}
         AddHandler theTimer.Tick, Sub()
-                                      Dim theDialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso Not TypeOf f Is MainForm)
+                                      Dim theDialog As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso Not TypeOf f Is MainForm)
                                       If theDialog Is Nothing Then Exit Sub
                                       theTimer.Stop()
                                       theTimer.Dispose()
@@ -79,12 +79,13 @@ Friend Module TheUi
     ''' <summary>
     ''' Types the file name into the save dialog and clicks Save. Mono's dialog first forgets the
     ''' folder and names it keeps in ~/.mono/mwf_config: a kept folder that is gone opens it behind
-    ''' a warning box.
+    ''' a warning box. theNext, run before the click, answers what Save opens.
     ''' </summary>
-    Friend Sub AnswerSaveAs(ByVal theFile As String)
+    Friend Sub AnswerSaveAs(ByVal theFile As String, Optional ByVal theNext As Action = Nothing)
         GetType(Form).Assembly.GetType("System.Windows.Forms.MWFConfig").GetMethod("RemoveClass", Reflection.BindingFlags.Static Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, {"FileDialog"})
         AnswerDialog(Sub(theDialog)
                          AllControls(theDialog).OfType(Of ComboBox).Where(Function(c) c.GetType() Is GetType(ComboBox)).OrderBy(Function(c) c.Top).First().Text = theFile
+                         If theNext IsNot Nothing Then theNext()
                          ClickButton(theDialog, "Save")
                      End Sub)
     End Sub
