@@ -2087,7 +2087,7 @@ Partial Class MainForm
 		Me.ValueDurationOldFiles.Name = "ValueDurationOldFiles"
 		Me.ValueDurationOldFiles.Size = New System.Drawing.Size(21, 33)
 		Me.ValueDurationOldFiles.TabIndex = 26
-		Me.ValueDurationOldFiles.Text = "6"
+		Me.ValueDurationOldFiles.Text = "12"
 		Me.ValueDurationOldFiles.TextAlign = System.Drawing.ContentAlignment.TopRight
 		'
 		'LabelDurationOldFiles
